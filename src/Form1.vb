@@ -106,6 +106,59 @@ Public Class Form1
     End Sub
 
     ''' <summary>
+    ''' Fills the left grid and dane from a file of one value a line. The differencing level returns
+    ''' to 0, as after a drop, because the new values are not derived from the stored copy.
+    ''' </summary>
+    Sub TworzTabele(ByVal filename As String)
+        PoziomZroznicowania1 = 0
+        Button6.Text = "Różnicuj (" + PoziomZroznicowania1.ToString() + ")"
+        WczytajKolumne(filename, DataGridView1, dane)
+        Label3.Text = dane.Count
+        If DataGridView1.Rows.Count > 2 Then
+            Button6.Enabled = True
+        Else
+            Button6.Enabled = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Same as TworzTabele, for the right grid, dane2 and Button7.
+    ''' </summary>
+    Sub TworzTabele2(ByVal filename As String)
+        PoziomZroznicowania2 = 0
+        Button7.Text = "Różnicuj (" + PoziomZroznicowania2.ToString() + ")"
+        WczytajKolumne(filename, DataGridView2, dane2)
+        Label4.Text = dane2.Count
+        If DataGridView2.Rows.Count > 2 Then
+            Button7.Enabled = True
+        Else
+            Button7.Enabled = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Adds each non-blank line of the file, trimmed, as a row of tabela and a value of lista. The
+    ''' first line that is not a number is reported once and ends the loading. kontroler is False
+    ''' meanwhile, so the row handlers do not rebuild lista from the half-filled grid.
+    ''' </summary>
+    Private Sub WczytajKolumne(ByVal filename As String, ByVal tabela As DataGridView, ByVal lista As List(Of Double))
+        Dim linie As String() = My.Computer.FileSystem.ReadAllText(filename).Split(New String() {vbLf}, StringSplitOptions.None)
+        kontroler = False
+        For i = 0 To linie.Length - 1
+            If linie(i).Trim() <> "" Then
+                Try
+                    lista.Add(Convert.ToDouble(linie(i).Trim()))
+                Catch ex As Exception
+                    MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                    Exit For
+                End Try
+                tabela.Rows.Add(linie(i).Trim())
+            End If
+        Next
+        kontroler = True
+    End Sub
+
+    ''' <summary>
     ''' Builds a lagged pair from the left column alone. x takes rows przesuniecie to the last row,
     ''' and y takes rows 0 to last - przesuniecie, so x(i) pairs with the value przesuniecie rows
     ''' earlier. Example: values 1,2,3,4,5 with lag 2 give x = 3,4,5 and y = 1,2,3. The right grid
