@@ -184,9 +184,8 @@ Public Class Form1
         'zmieniam dane1 na dane 2 i uzupełniam też dane1
         'parametr przesuniecia nie mogy być mniejszy niż ilosc danych w kolumnie 1
         dane.Clear()
-        ' Rows.Count includes the placeholder row, so the lag is compared with the data-row count
-        ' plus one.
-        If DataGridView1.Rows.Count <= przesuniecie Then
+        ' Rows.Count includes the placeholder row, so the lag is compared with the data-row count.
+        If DataGridView1.Rows.Count - 1 <= przesuniecie Then
             MsgBox("Zostało ustawione zbyt duże przesunięcie w stosunku do ilości danych w tabeli.")
         Else
             dane2.Clear()
@@ -223,7 +222,7 @@ Public Class Form1
             Wykres2.Series(1).Points.Clear()
 
         End If
-        kontroler = False
+        kontroler = True
     End Sub
 
     ''' <summary>
@@ -1136,7 +1135,7 @@ Public Class Form1
             Label3.Text = dane.Count
             Label4.Text = dane2.Count
         End If
-        kontroler = False
+        kontroler = True
     End Sub
 
     Sub regresjawielomianowa()
@@ -1220,13 +1219,11 @@ Public Class Form1
                         ' dane is cleared afterwards so that only the pasted values remain.
                         DataGridView1.Rows.Clear()
                         dane.Clear()
-                        ' The last piece is never read. After a trailing separator it is the empty
-                        ' string: "1\r\n2\r\n" splits into "1", "2" and "", which yields two
-                        ' values.
-                        For i = 0 To linie.Length - 2
+                        ' Empty pieces, such as the one after a trailing separator, are skipped.
+                        For i = 0 To linie.Length - 1
                             If linie(i) <> "" Then
                                 DataGridView1.Rows.Add()
-                                DataGridView1.Rows(i).Cells(0).Value = linie(i)
+                                DataGridView1.Rows(DataGridView1.Rows.Count - 2).Cells(0).Value = linie(i)
                                 dane.Add(linie(i))
                             End If
                         Next
@@ -1267,10 +1264,10 @@ Public Class Form1
 
                         DataGridView2.Rows.Clear()
                         dane2.Clear()
-                        For i = 0 To linie.Length - 2
+                        For i = 0 To linie.Length - 1
                             If linie(i) <> "" Then
                                 DataGridView2.Rows.Add()
-                                DataGridView2.Rows(i).Cells(0).Value = linie(i)
+                                DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(0).Value = linie(i)
                                 dane2.Add(linie(i))
                             End If
                         Next
@@ -1310,10 +1307,10 @@ Public Class Form1
 
             DataGridView1.Rows.Clear()
             dane.Clear()
-            For i = 0 To linie.Length - 2
+            For i = 0 To linie.Length - 1
                 If linie(i) <> "" Then
                     DataGridView1.Rows.Add()
-                    DataGridView1.Rows(i).Cells(0).Value = linie(i)
+                    DataGridView1.Rows(DataGridView1.Rows.Count - 2).Cells(0).Value = linie(i)
                     dane.Add(linie(i))
                 End If
             Next
@@ -1338,10 +1335,10 @@ Public Class Form1
 
             DataGridView1.Rows.Clear()
             dane.Clear()
-            For i = 0 To linie.Length - 2
+            For i = 0 To linie.Length - 1
                 If linie(i) <> "" Then
                     DataGridView1.Rows.Add()
-                    DataGridView1.Rows(i).Cells(0).Value = linie(i)
+                    DataGridView1.Rows(DataGridView1.Rows.Count - 2).Cells(0).Value = linie(i)
                     dane.Add(linie(i))
                 End If
             Next
@@ -1390,10 +1387,10 @@ Public Class Form1
             End If
             DataGridView2.Rows.Clear()
             dane2.Clear()
-            For i = 0 To linie.Length - 2
+            For i = 0 To linie.Length - 1
                 If linie(i) <> "" Then
                     DataGridView2.Rows.Add()
-                    DataGridView2.Rows(i).Cells(0).Value = linie(i)
+                    DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(0).Value = linie(i)
                     dane2.Add(linie(i))
                 End If
             Next
@@ -1416,10 +1413,10 @@ Public Class Form1
 
             DataGridView2.Rows.Clear()
             dane2.Clear()
-            For i = 0 To linie.Length - 2
+            For i = 0 To linie.Length - 1
                 If linie(i) <> "" Then
                     DataGridView2.Rows.Add()
-                    DataGridView2.Rows(i).Cells(0).Value = linie(i)
+                    DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(0).Value = linie(i)
                     dane2.Add(linie(i))
                 End If
             Next
@@ -1488,10 +1485,10 @@ Public Class Form1
 
                 DataGridView1.Rows.Clear()
                 dane.Clear()
-                For i = 0 To linie.Length - 2
+                For i = 0 To linie.Length - 1
                     If linie(i) <> "" Then
                         DataGridView1.Rows.Add()
-                        DataGridView1.Rows(i).Cells(0).Value = linie(i)
+                        DataGridView1.Rows(DataGridView1.Rows.Count - 2).Cells(0).Value = linie(i)
                         dane.Add(linie(i))
                     End If
                 Next
@@ -1546,10 +1543,10 @@ Public Class Form1
 
                 DataGridView2.Rows.Clear()
                 dane2.Clear()
-                For i = 0 To linie.Length - 2
+                For i = 0 To linie.Length - 1
                     If linie(i) <> "" Then
                         DataGridView2.Rows.Add()
-                        DataGridView2.Rows(i).Cells(0).Value = linie(i)
+                        DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(0).Value = linie(i)
                         dane2.Add(linie(i))
                     End If
                 Next
