@@ -35,9 +35,11 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             If ChartAreas.Count > 0 Then
                 Dim ax = ChartAreas(0).AxisX, ay = ChartAreas(0).AxisY
                 Dim x0 = ax.Minimum, x1 = ax.Maximum, y0 = ay.Minimum, y1 = ay.Maximum
+                ' Points are placed a few pixels inside the frame, so those at the ends of a range show.
+                Dim plot = Rectangle.Inflate(frame, -8, -8)
                 Dim map = Function(x As Double, y As Double) New PointF(
-                    CSng(Math.Max(-10000.0, Math.Min(10000.0, frame.Left + (x - x0) / (x1 - x0) * frame.Width))),
-                    CSng(Math.Max(-10000.0, Math.Min(10000.0, frame.Bottom - (y - y0) / (y1 - y0) * frame.Height))))
+                    CSng(Math.Max(-10000.0, Math.Min(10000.0, plot.Left + (x - x0) / (x1 - x0) * plot.Width))),
+                    CSng(Math.Max(-10000.0, Math.Min(10000.0, plot.Bottom - (y - y0) / (y1 - y0) * plot.Height))))
                 g.SetClip(frame)
                 Dim colors = {Color.SteelBlue, Color.Firebrick, Color.DarkGreen}
                 For s = 0 To Series.Count - 1
