@@ -62,7 +62,7 @@ Module Ui
     ''' <summary>
     ''' Runs akcja and answers each modal dialog it opens: a message box is closed and its text kept,
     ''' any other dialog gets the next answer in its text field and is accepted (closed once none is left).
-    ''' Returns the messages.
+    ''' Returns the messages, which Mono's message box keeps in its field msgbox_text.
     ''' </summary>
     Function Dialogi(ByVal akcja As Action, ParamArray odpowiedzi() As String) As List(Of String)
         Dim komunikaty As New List(Of String)
@@ -97,7 +97,10 @@ Module Ui
         GetType(Control).GetMethod(metoda, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(kontrolka, {argumenty})
     End Sub
 
-    ''' <summary>Right-clicks kontrolka and clicks the item of the context menu it opened.</summary>
+    ''' <summary>
+    ''' Right-clicks kontrolka and clicks the item of the context menu it opened, found among the tool
+    ''' strips that Mono's ToolStripManager lists in its field toolstrips.
+    ''' </summary>
     Sub Menu(ByVal kontrolka As Control, ByVal pozycja As String)
         Zdarzenie(kontrolka, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 10, 10, 0))
         Dim paski = CType(GetType(ToolStripManager).GetField("toolstrips", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing), List(Of WeakReference))
