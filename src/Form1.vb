@@ -144,15 +144,16 @@ Public Class Form1
     Private Sub WczytajKolumne(ByVal filename As String, ByVal tabela As DataGridView, ByVal lista As List(Of Double))
         Dim linie As String() = My.Computer.FileSystem.ReadAllText(filename).Split(New String() {vbLf}, StringSplitOptions.None)
         kontroler = False
-        For i = 0 To linie.Length - 1
-            If linie(i).Trim() <> "" Then
+        For Each linia In linie
+            Dim wartosc As String = linia.Trim()
+            If wartosc <> "" Then
                 Try
-                    lista.Add(Convert.ToDouble(linie(i).Trim()))
+                    lista.Add(Convert.ToDouble(wartosc))
                 Catch ex As Exception
                     MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
                     Exit For
                 End Try
-                tabela.Rows.Add(linie(i).Trim())
+                tabela.Rows.Add(wartosc)
             End If
         Next
         kontroler = True
