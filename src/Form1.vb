@@ -1616,18 +1616,19 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Rebuilds dane from the left grid after rows are added, skipping blank cells.
+    ''' Rebuilds dane from the left grid after rows are added or typed, skipping blank cells.
     ''' </summary>
-    Private Sub DataGridView1_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DataGridView1.RowsAdded
+    Private Sub DataGridView1_RowsAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.RowsAdded, DataGridView1.UserAddedRow
         'Gdy zostaną dodane pola do tabeli to program uaktualnia dane przekazywane do programu
         If kontroler = True Then
             dane.Clear()
             If DataGridView1.Rows.Count - 2 >= 0 Then
                 For nr = 0 To DataGridView1.Rows.Count - 2
                     Try
-                        ' Visual Basic compares Nothing as equal to "", so a cell never filled in
-                        ' is skipped like an empty one.
-                        If Not DataGridView1.Rows(nr).Cells(0).Value = "" Then
+                        ' Convert.ToString gives "" for Nothing, so a cell never filled in is
+                        ' skipped like an empty one, and a number left by Różnicuj, Cofnij or
+                        ' Przenieś is compared as text.
+                        If Not Convert.ToString(DataGridView1.Rows(nr).Cells(0).Value) = "" Then
 
                             dane.Add(Convert.ToDouble(DataGridView1.Rows(nr).Cells(0).Value))
                         End If
@@ -1721,7 +1722,7 @@ Public Class Form1
         Form2.Label6.Text = Label9.Text
     End Sub
 
-    Private Sub DataGridView2_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DataGridView2.RowsAdded
+    Private Sub DataGridView2_RowsAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView2.RowsAdded, DataGridView2.UserAddedRow
         'Gdy zostaną dodane pola do tabeli to program uaktualnia dane przekazywane do programu
         If kontroler = True Then
             dane2.Clear()
@@ -1730,7 +1731,7 @@ Public Class Form1
             If DataGridView2.Rows.Count - 1 >= 0 Then
                 For nr = 0 To DataGridView2.Rows.Count - 1
                     Try
-                        If Not DataGridView2.Rows(nr).Cells(0).Value = "" Then
+                        If Not Convert.ToString(DataGridView2.Rows(nr).Cells(0).Value) = "" Then
                             dane2.Add(Convert.ToDouble(DataGridView2.Rows(nr).Cells(0).Value))
                         End If
                     Catch ex As Exception

@@ -69,6 +69,31 @@ Public Class DaneTests
     End Sub
 
     <Fact>
+    Sub WpisaneWartosciTrafiajaDoDanych()
+        Ui.Run(Sub(f)
+                   Dim tabela = f.DataGridView1
+                   ' Typed as a user types: into the new row, through the cell's editing control.
+                   ' Mono then raises UserAddedRow, not RowsAdded.
+                   Dim wpisz = Sub(tekst As String)
+                                   tabela.CurrentCell = tabela.Rows(tabela.Rows.Count - 1).Cells(0)
+                                   tabela.BeginEdit(True)
+                                   tabela.EditingControl.Text = tekst
+                                   tabela.EndEdit()
+                               End Sub
+                   For Each tekst In {"1", "4", "9", "16"}
+                       wpisz(tekst)
+                   Next
+                   Assert.Equal("4", f.Label3.Text)
+                   Assert.True(f.Button6.Enabled)
+                   ' After Różnicuj the cells hold numbers; a value typed then joins them with no message.
+                   f.Button6.PerformClick()
+                   Assert.Empty(Ui.Dialogi(Sub() wpisz("9")))
+                   Assert.Equal({"3", "5", "7", "9"}, Ui.Kolumna(tabela))
+                   Assert.Equal("4", f.Label3.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Sub UpuszczonyTekstTrafiaDoKolejnychWierszy()
         Ui.Run(Sub(f)
                    Dim upuszczone As New DataObject(DataFormats.Text, "1;;2;3")
