@@ -179,6 +179,7 @@ Public Class Form1
             przesuniecie = Convert.ToInt32(NumericUpDown1.Value)
         Catch ex As Exception
             MsgBox("Wartość przesunięcia musi być liczbą całkowitą z przedziału od 0 - 999999999999999")
+            kontroler = True
             Exit Sub
         End Try
 

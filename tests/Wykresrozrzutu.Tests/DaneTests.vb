@@ -26,6 +26,12 @@ Public Class DaneTests
                    f.NumericUpDown1.Value = 5
                    Assert.Equal({"Zostało ustawione zbyt duże przesunięcie w stosunku do ilości danych w tabeli."}, Ui.Dialogi(Sub() f.Button3.PerformClick()))
                    Assert.Equal({"7"}, Ui.Kolumna(f.DataGridView2))
+                   ' A lag beyond the Integer range is reported, and the row handlers still work.
+                   f.NumericUpDown1.Value = 3000000000D
+                   Assert.Equal({"Wartość przesunięcia musi być liczbą całkowitą z przedziału od 0 - 999999999999999"}, Ui.Dialogi(Sub() f.Button3.PerformClick()))
+                   f.DataGridView1.Rows.RemoveAt(0)
+                   f.DataGridView1.Rows.RemoveAt(0)
+                   Assert.Equal("3", f.Label3.Text)
                End Sub)
     End Sub
 
