@@ -70,7 +70,7 @@ Public Class Form1
                 End If
             End With
         Catch ex As Exception
-
+            MsgBox("Nie można odczytać wybranego pliku.")
         End Try
     End Sub
 
@@ -101,7 +101,7 @@ Public Class Form1
                 End If
             End With
         Catch ex As Exception
-
+            MsgBox("Nie można odczytać wybranego pliku.")
         End Try
     End Sub
 
