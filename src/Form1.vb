@@ -347,10 +347,12 @@ Public Class Form1
         'ustawiam danie na wartosci sformatowane
         Wykres2.ChartAreas(0).AxisY.LabelStyle.Format = "N2"
         ' With one point Min equals Max, which would give the Y axis zero height. The range is
-        ' widened by half the value on each side, so a value of 10 gives an axis from 5 to 15.
+        ' widened by half the value's size on each side, so 10 gives an axis from 5 to 15 and -10
+        ' one from -15 to -5. A value of 0 is widened by 1.
         If (dane2.Count = 1) Then
-            Wykres2.ChartAreas(0).AxisY.Minimum = Val((dane2.Min()) - 0.5 * (dane2.Min()))
-            Wykres2.ChartAreas(0).AxisY.Maximum = Val((dane2.Max()) + 0.5 * (dane2.Max()))
+            Dim polowa As Double = If(dane2.Min() = 0, 1, 0.5 * Math.Abs(dane2.Min()))
+            Wykres2.ChartAreas(0).AxisY.Minimum = Val(dane2.Min() - polowa)
+            Wykres2.ChartAreas(0).AxisY.Maximum = Val(dane2.Max() + polowa)
         Else
             Wykres2.ChartAreas(0).AxisY.Minimum = Val(dane2.Min())
             Wykres2.ChartAreas(0).AxisY.Maximum = Val(dane2.Max())
