@@ -201,11 +201,23 @@ Public Class Form1
             ' Grey marks the rows that went into x.
             For i = przesuniecie To DataGridView1.Rows.Count - 2
                 DataGridView1.Rows(i).Cells(0).Style.BackColor = Color.LightGray
-                dane.Add(DataGridView1.Rows(i).Cells(0).Value)
+                Try
+                    dane.Add(DataGridView1.Rows(i).Cells(0).Value)
+                Catch ex As Exception
+                    MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                    kontroler = True
+                    Exit Sub
+                End Try
             Next
             '**** Uzupełniam dane 2
             For i = 0 To DataGridView1.Rows.Count - 2 - przesuniecie
-                dane2.Add(DataGridView1.Rows(i).Cells(0).Value)
+                Try
+                    dane2.Add(DataGridView1.Rows(i).Cells(0).Value)
+                Catch ex As Exception
+                    MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                    kontroler = True
+                    Exit Sub
+                End Try
             Next
 
             '**** Uzupełninie Zawartosci DataGridView2 tak zeby zawierala to z dane2
@@ -242,7 +254,12 @@ Public Class Form1
 
         If DataGridView2.Rows.Count - 2 >= 0 Then
             For nr = 0 To DataGridView2.Rows.Count - 2
-                dane2.Add(Convert.ToDouble(DataGridView2.Rows(nr).Cells(0).Value))
+                Try
+                    dane2.Add(Convert.ToDouble(DataGridView2.Rows(nr).Cells(0).Value))
+                Catch ex As Exception
+                    MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                    Exit Sub
+                End Try
             Next
         End If
 
@@ -1107,7 +1124,12 @@ Public Class Form1
                     DataGridView1.Rows.Add()
                     DataGridView1.Rows(nr).Cells(0).Value = nr + 1
                     dane.Add(nr + 1)
-                    dane2.Add(CDbl(DataGridView2.Rows(nr).Cells(0).Value))
+                    Try
+                        dane2.Add(CDbl(DataGridView2.Rows(nr).Cells(0).Value))
+                    Catch ex As Exception
+                        MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                        Exit For
+                    End Try
                 Next
             End If
             Label3.Text = dane.Count
@@ -1228,7 +1250,12 @@ Public Class Form1
                             If linie(i) <> "" Then
                                 DataGridView1.Rows.Add()
                                 DataGridView1.Rows(DataGridView1.Rows.Count - 2).Cells(0).Value = linie(i)
-                                dane.Add(linie(i))
+                                Try
+                                    dane.Add(linie(i))
+                                Catch ex As Exception
+                                    MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                                    Exit For
+                                End Try
                             End If
                         Next
                         Label3.Text = dane.Count
@@ -1272,7 +1299,12 @@ Public Class Form1
                             If linie(i) <> "" Then
                                 DataGridView2.Rows.Add()
                                 DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(0).Value = linie(i)
-                                dane2.Add(linie(i))
+                                Try
+                                    dane2.Add(linie(i))
+                                Catch ex As Exception
+                                    MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                                    Exit For
+                                End Try
                             End If
                         Next
                         Label4.Text = dane2.Count
@@ -1315,7 +1347,12 @@ Public Class Form1
                 If linie(i) <> "" Then
                     DataGridView1.Rows.Add()
                     DataGridView1.Rows(DataGridView1.Rows.Count - 2).Cells(0).Value = linie(i)
-                    dane.Add(linie(i))
+                    Try
+                        dane.Add(linie(i))
+                    Catch ex As Exception
+                        MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                        Exit For
+                    End Try
                 End If
             Next
             Label3.Text = dane.Count
@@ -1343,7 +1380,12 @@ Public Class Form1
                 If linie(i) <> "" Then
                     DataGridView1.Rows.Add()
                     DataGridView1.Rows(DataGridView1.Rows.Count - 2).Cells(0).Value = linie(i)
-                    dane.Add(linie(i))
+                    Try
+                        dane.Add(linie(i))
+                    Catch ex As Exception
+                        MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                        Exit For
+                    End Try
                 End If
             Next
             Label3.Text = dane.Count
@@ -1395,7 +1437,12 @@ Public Class Form1
                 If linie(i) <> "" Then
                     DataGridView2.Rows.Add()
                     DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(0).Value = linie(i)
-                    dane2.Add(linie(i))
+                    Try
+                        dane2.Add(linie(i))
+                    Catch ex As Exception
+                        MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                        Exit For
+                    End Try
                 End If
             Next
             Label4.Text = dane2.Count
@@ -1421,7 +1468,12 @@ Public Class Form1
                 If linie(i) <> "" Then
                     DataGridView2.Rows.Add()
                     DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(0).Value = linie(i)
-                    dane2.Add(linie(i))
+                    Try
+                        dane2.Add(linie(i))
+                    Catch ex As Exception
+                        MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                        Exit For
+                    End Try
                 End If
             Next
             Label4.Text = dane2.Count
@@ -1493,7 +1545,12 @@ Public Class Form1
                     If linie(i) <> "" Then
                         DataGridView1.Rows.Add()
                         DataGridView1.Rows(DataGridView1.Rows.Count - 2).Cells(0).Value = linie(i)
-                        dane.Add(linie(i))
+                        Try
+                            dane.Add(linie(i))
+                        Catch ex As Exception
+                            MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                            Exit For
+                        End Try
                     End If
                 Next
                 Label3.Text = dane.Count
@@ -1551,7 +1608,12 @@ Public Class Form1
                     If linie(i) <> "" Then
                         DataGridView2.Rows.Add()
                         DataGridView2.Rows(DataGridView2.Rows.Count - 2).Cells(0).Value = linie(i)
-                        dane2.Add(linie(i))
+                        Try
+                            dane2.Add(linie(i))
+                        Catch ex As Exception
+                            MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                            Exit For
+                        End Try
                     End If
                 Next
                 Label4.Text = dane2.Count
@@ -1579,7 +1641,12 @@ Public Class Form1
             If PoziomZroznicowania1 = 0 Then 'przy pierwszym zróżnicowaniu utwórz kopie zmiennych które pozniej będziesz przywracał przyciskiem powrot
                 danePrzedRozniocowaniem.Clear()
                 For i = 0 To DataGridView1.Rows.Count() - 2
-                    danePrzedRozniocowaniem.Add(DataGridView1.Rows(i).Cells(0).Value)
+                    Try
+                        danePrzedRozniocowaniem.Add(DataGridView1.Rows(i).Cells(0).Value)
+                    Catch ex As Exception
+                        MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                        Exit Sub
+                    End Try
                 Next
             End If
 
@@ -1591,7 +1658,12 @@ Public Class Form1
             For i = 0 To DataGridView1.Rows.Count() - 2
                 ' Cells hold strings after a paste or drop, and adding them to a List(Of Double)
                 ' converts them.
-                danePomocnicza.Add(DataGridView1.Rows(i).Cells(0).Value)
+                Try
+                    danePomocnicza.Add(DataGridView1.Rows(i).Cells(0).Value)
+                Catch ex As Exception
+                    MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                    Exit Sub
+                End Try
             Next
             PoziomZroznicowania1 += 1
             Button6.Text = "Różnicuj (" + PoziomZroznicowania1.ToString() + ")"
@@ -1684,7 +1756,12 @@ Public Class Form1
             If PoziomZroznicowania2 = 0 Then 'przy pierwszym zróżnicowaniu utwórz kopie zmiennych które pozniej będziesz przywracał przyciskiem powrot
                 danePrzedRozniocowaniem2.Clear()
                 For i = 0 To DataGridView2.Rows.Count() - 2
-                    danePrzedRozniocowaniem2.Add(DataGridView2.Rows(i).Cells(0).Value)
+                    Try
+                        danePrzedRozniocowaniem2.Add(DataGridView2.Rows(i).Cells(0).Value)
+                    Catch ex As Exception
+                        MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                        Exit Sub
+                    End Try
                 Next
             End If
 
@@ -1694,7 +1771,12 @@ Public Class Form1
             'Wprowadzam dane do tablicy pomocniczej, tak aby róznicowac tablice
             'Dane są pobierane z datagridView
             For i = 0 To DataGridView2.Rows.Count() - 2
-                danePomocnicza.Add(DataGridView2.Rows(i).Cells(0).Value)
+                Try
+                    danePomocnicza.Add(DataGridView2.Rows(i).Cells(0).Value)
+                Catch ex As Exception
+                    MsgBox("jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane.")
+                    Exit Sub
+                End Try
             Next
             PoziomZroznicowania2 += 1
             Button7.Text = "Różnicuj (" + PoziomZroznicowania2.ToString() + ")"

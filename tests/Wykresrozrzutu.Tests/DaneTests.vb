@@ -36,6 +36,33 @@ Public Class DaneTests
     End Sub
 
     <Fact>
+    Sub SlowoWTabeliPokazujeKomunikat()
+        Ui.Run(Sub(f)
+                   Dim komunikat = {"jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane."}
+                   Ui.Wpisz(f.DataGridView1, 1, 2, 3)
+                   f.DataGridView1.Rows(2).Cells(0).Value = "abc"
+                   Assert.Equal(komunikat, Ui.Dialogi(Sub() f.Button6.PerformClick()))
+                   Assert.Equal("Różnicuj (0)", f.Button6.Text)
+                   ' Przenieś reports it for x and for y, and the row handlers still work.
+                   Assert.Equal(komunikat, Ui.Dialogi(Sub() f.Button3.PerformClick()))
+                   f.DataGridView1.Rows.RemoveAt(2)
+                   Assert.Equal("2", f.Label3.Text)
+                   f.DataGridView1.Rows(0).Cells(0).Value = "abc"
+                   f.NumericUpDown1.Value = 1
+                   Assert.Equal(komunikat, Ui.Dialogi(Sub() f.Button3.PerformClick()))
+                   ' On the right at the second Różnicuj, and in plain function mode.
+                   Ui.Wpisz(f.DataGridView2, 1, 2, 3, 4)
+                   f.Button7.PerformClick()
+                   f.DataGridView2.Rows(0).Cells(0).Value = "abc"
+                   Assert.Equal(komunikat, Ui.Dialogi(Sub() f.Button7.PerformClick()))
+                   Assert.Equal("Różnicuj (1)", f.Button7.Text)
+                   Assert.Equal(komunikat, Ui.Dialogi(Sub() f.CheckBox1.Checked = True))
+                   f.DataGridView2.Rows.RemoveAt(0)
+                   Assert.Equal("2", f.Label4.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Sub ZwyklyWykresFunkcji()
         Ui.Run(Sub(f)
                    Ui.Wpisz(f.DataGridView2, 4, 5, 6)
@@ -106,6 +133,11 @@ Public Class DaneTests
                    Ui.Dialogi(Sub() Ui.Zdarzenie(f.DataGridView1, "OnDragDrop", New DragEventArgs(upuszczone, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)), ";")
                    Assert.Equal({"1", "2", "3"}, Ui.Kolumna(f.DataGridView1))
                    Assert.Equal("3", f.Label3.Text)
+                   ' A piece that is not a number is reported once and ends the paste.
+                   upuszczone = New DataObject(DataFormats.Text, "1;x;3")
+                   Assert.Equal({"jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane."}, Ui.Dialogi(Sub() Ui.Zdarzenie(f.DataGridView1, "OnDragDrop", New DragEventArgs(upuszczone, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)), ";"))
+                   Assert.Equal({"1", "x"}, Ui.Kolumna(f.DataGridView1))
+                   Assert.Equal("1", f.Label3.Text)
                End Sub)
     End Sub
 

@@ -22,6 +22,8 @@ Public Class WykresTests
                    Assert.Equal({"Dane muszą być ilościowo równe."}, Ui.Dialogi(Sub() f.Button4.PerformClick()))
                    f.DataGridView1.Rows(0).Cells(0).Value = "abc"
                    Assert.Equal({"jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane."}, Ui.Dialogi(Sub() f.Button4.PerformClick()))
+                   f.DataGridView2.Rows(0).Cells(0).Value = "abc"
+                   Assert.Equal({"jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane."}, Ui.Dialogi(Sub() f.Button4.PerformClick()))
                    Assert.Equal(0, f.Wykres2.Series(0).Points.Count)
                End Sub)
     End Sub
