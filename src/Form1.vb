@@ -1330,7 +1330,12 @@ Public Class Form1
             Dim linie As String()
             ' Only the first file is read when several are dropped.
             Dim Files() As String = e.Data.GetData(DataFormats.FileDrop)
-            contents_of_file = My.Computer.FileSystem.ReadAllText(Files(0))
+            Try
+                contents_of_file = My.Computer.FileSystem.ReadAllText(Files(0))
+            Catch ex As Exception
+                MsgBox("Nie można odczytać wybranego pliku.")
+                Exit Sub
+            End Try
             strdane = contents_of_file
 
             separator = InputBox("Wprowadź znak separatora. (pozostawienie pustego pola oznacza użycie tabulatora)")
@@ -1421,7 +1426,12 @@ Public Class Form1
             Dim separator As String
             Dim linie As String()
             Dim Files() As String = e.Data.GetData(DataFormats.FileDrop)
-            contents_of_file = My.Computer.FileSystem.ReadAllText(Files(0))
+            Try
+                contents_of_file = My.Computer.FileSystem.ReadAllText(Files(0))
+            Catch ex As Exception
+                MsgBox("Nie można odczytać wybranego pliku.")
+                Exit Sub
+            End Try
             strdane = contents_of_file
 
             separator = InputBox("Wprowadź znak separatora. (pozostawienie pustego pola oznacza użycie tabulatora)")

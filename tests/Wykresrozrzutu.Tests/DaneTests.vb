@@ -138,6 +138,10 @@ Public Class DaneTests
                    Assert.Equal({"jedno lub więcej danych w tabeli nie jest liczbą, sprawdź swoje dane."}, Ui.Dialogi(Sub() Ui.Zdarzenie(f.DataGridView1, "OnDragDrop", New DragEventArgs(upuszczone, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)), ";"))
                    Assert.Equal({"1", "x"}, Ui.Kolumna(f.DataGridView1))
                    Assert.Equal("1", f.Label3.Text)
+                   ' A dropped folder cannot be read: that is reported and the column stays.
+                   upuszczone = New DataObject(DataFormats.FileDrop, {IO.Path.GetTempPath()})
+                   Assert.Equal({"Nie można odczytać wybranego pliku."}, Ui.Dialogi(Sub() Ui.Zdarzenie(f.DataGridView1, "OnDragDrop", New DragEventArgs(upuszczone, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))))
+                   Assert.Equal({"1", "x"}, Ui.Kolumna(f.DataGridView1))
                End Sub)
     End Sub
 
