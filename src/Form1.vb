@@ -623,17 +623,17 @@ Public Class Form1
         Wykres2.Series(1).Name = "Regresja liniowa" 'ustawiam nazwę z legendzie
         Wykres2.Series(1).BorderWidth = 1 'ustawiam szerokosc linii na 1
 
-        Dim pozycjaNaOsiYPoczatkowa As Double
-        Dim pozycjaNaOsiYKoncowa As Double
+        Dim pozycjaNaOsiXPoczatkowa As Double
+        Dim pozycjaNaOsiXKoncowa As Double
         Dim krokWyswietlania As Double
 
-        pozycjaNaOsiYPoczatkowa = Wykres2.ChartAreas(0).AxisX.Minimum ' poczatkowa pozycja na wykresie AxsiX
-        pozycjaNaOsiYKoncowa = Wykres2.ChartAreas(0).AxisX.Maximum 'koncowa pozycja na wykresie AxsiX
+        pozycjaNaOsiXPoczatkowa = Wykres2.ChartAreas(0).AxisX.Minimum ' poczatkowa pozycja na wykresie AxsiX
+        pozycjaNaOsiXKoncowa = Wykres2.ChartAreas(0).AxisX.Maximum 'koncowa pozycja na wykresie AxsiX
         ' The curve is sampled at steps of 1% of the visible X range, about 100 points. Example: a
         ' range of 0 to 10 gives a step of 0.1.
         krokWyswietlania = (Wykres2.ChartAreas(0).AxisX.Maximum - Wykres2.ChartAreas(0).AxisX.Minimum) * 0.01 'Odstęp miedzy punktami (liczony jako procent z przedziału wykresu osi X)
 
-        For i = pozycjaNaOsiYPoczatkowa To pozycjaNaOsiYKoncowa Step krokWyswietlania 'dodaje w pętli wszystkie równych sobie odstępujących pkt wykresu 
+        For i = pozycjaNaOsiXPoczatkowa To pozycjaNaOsiXKoncowa Step krokWyswietlania 'dodaje w pętli wszystkie równych sobie odstępujących pkt wykresu 
             Wykres2.Series(1).Points.AddXY(i, alfa0 + alfa1 * i) 'w miejscu "i" o pole deltaOdleglosc dodaje dodatkowy przypisany obliczonym parametrom punkt
         Next
 
@@ -732,15 +732,15 @@ Public Class Form1
         Wykres2.Series(1).Name = "Regresja logarytmiczna" 'ustawiam nazwę z legendzie
         Wykres2.Series(1).BorderWidth = 1 'ustawiam szerokosc linii na 1
 
-        Dim pozycjaNaOsiYPoczatkowa As Double
-        Dim pozycjaNaOsiYKoncowa As Double
+        Dim pozycjaNaOsiXPoczatkowa As Double
+        Dim pozycjaNaOsiXKoncowa As Double
         Dim krokWyswietlania As Double
 
-        pozycjaNaOsiYPoczatkowa = Wykres2.ChartAreas(0).AxisX.Minimum ' poczatkowa pozycja na wykresie AxsiX
-        pozycjaNaOsiYKoncowa = Wykres2.ChartAreas(0).AxisX.Maximum 'koncowa pozycja na wykresie AxsiX
+        pozycjaNaOsiXPoczatkowa = Wykres2.ChartAreas(0).AxisX.Minimum ' poczatkowa pozycja na wykresie AxsiX
+        pozycjaNaOsiXKoncowa = Wykres2.ChartAreas(0).AxisX.Maximum 'koncowa pozycja na wykresie AxsiX
         krokWyswietlania = (Wykres2.ChartAreas(0).AxisX.Maximum - Wykres2.ChartAreas(0).AxisX.Minimum) * 0.01 'Odstęp miedzy punktami (liczony jako procent z przedziału wykresu osi X)
 
-        For i = pozycjaNaOsiYPoczatkowa To pozycjaNaOsiYKoncowa Step krokWyswietlania 'dodaje w pętli wszystkie równych sobie odstępujących pkt wykresu 
+        For i = pozycjaNaOsiXPoczatkowa To pozycjaNaOsiXKoncowa Step krokWyswietlania 'dodaje w pętli wszystkie równych sobie odstępujących pkt wykresu 
             ' Skips x = 0 along the sampled range, where ln would be -Infinity.
             If i <> 0 Then
                 Wykres2.Series(1).Points.AddXY(i, alfa0 + alfa1 * Math.Log(i)) 'w miejscu "i" o pole deltaOdleglosc dodaje dodatkowy przypisany obliczonym parametrom punkt
@@ -833,15 +833,15 @@ Public Class Form1
         Wykres2.Series(1).Name = "Regresja wykładnicza" 'ustawiam nazwę z legendzie
         Wykres2.Series(1).BorderWidth = 1 'ustawiam szerokosc linii na 1
 
-        Dim pozycjaNaOsiYPoczatkowa As Double
-        Dim pozycjaNaOsiYKoncowa As Double
+        Dim pozycjaNaOsiXPoczatkowa As Double
+        Dim pozycjaNaOsiXKoncowa As Double
         Dim krokWyswietlania As Double
 
-        pozycjaNaOsiYPoczatkowa = Wykres2.ChartAreas(0).AxisX.Minimum ' poczatkowa pozycja na wykresie AxsiX
-        pozycjaNaOsiYKoncowa = Wykres2.ChartAreas(0).AxisX.Maximum 'koncowa pozycja na wykresie AxsiX
+        pozycjaNaOsiXPoczatkowa = Wykres2.ChartAreas(0).AxisX.Minimum ' poczatkowa pozycja na wykresie AxsiX
+        pozycjaNaOsiXKoncowa = Wykres2.ChartAreas(0).AxisX.Maximum 'koncowa pozycja na wykresie AxsiX
         krokWyswietlania = (Wykres2.ChartAreas(0).AxisX.Maximum - Wykres2.ChartAreas(0).AxisX.Minimum) * 0.01 'Odstęp miedzy punktami (liczony jako procent z przedziału wykresu osi X)
 
-        For i = pozycjaNaOsiYPoczatkowa To pozycjaNaOsiYKoncowa Step krokWyswietlania 'dodaje w pętli wszystkie równych sobie odstępujących pkt wykresu 
+        For i = pozycjaNaOsiXPoczatkowa To pozycjaNaOsiXKoncowa Step krokWyswietlania 'dodaje w pętli wszystkie równych sobie odstępujących pkt wykresu 
             Wykres2.Series(1).Points.AddXY(i, Math.Exp(alfa0 + alfa1 * i)) 'w miejscu "i" o pole deltaOdleglosc dodaje dodatkowy przypisany obliczonym parametrom punkt
         Next
 
@@ -932,15 +932,15 @@ Public Class Form1
         Wykres2.Series(1).Name = "Regresja potęgowa" 'ustawiam nazwę z legendzie
         Wykres2.Series(1).BorderWidth = 1 'ustawiam szerokosc linii na 1
 
-        Dim pozycjaNaOsiYPoczatkowa As Double
-        Dim pozycjaNaOsiYKoncowa As Double
+        Dim pozycjaNaOsiXPoczatkowa As Double
+        Dim pozycjaNaOsiXKoncowa As Double
         Dim krokWyswietlania As Double
 
-        pozycjaNaOsiYPoczatkowa = Wykres2.ChartAreas(0).AxisX.Minimum ' poczatkowa pozycja na wykresie AxsiX
-        pozycjaNaOsiYKoncowa = Wykres2.ChartAreas(0).AxisX.Maximum 'koncowa pozycja na wykresie AxsiX
+        pozycjaNaOsiXPoczatkowa = Wykres2.ChartAreas(0).AxisX.Minimum ' poczatkowa pozycja na wykresie AxsiX
+        pozycjaNaOsiXKoncowa = Wykres2.ChartAreas(0).AxisX.Maximum 'koncowa pozycja na wykresie AxsiX
         krokWyswietlania = (Wykres2.ChartAreas(0).AxisX.Maximum - Wykres2.ChartAreas(0).AxisX.Minimum) * 0.01 'Odstęp miedzy punktami (liczony jako procent z przedziału wykresu osi X)
 
-        For i = pozycjaNaOsiYPoczatkowa To pozycjaNaOsiYKoncowa Step krokWyswietlania 'dodaje w pętli wszystkie równych sobie odstępujących pkt wykresu 
+        For i = pozycjaNaOsiXPoczatkowa To pozycjaNaOsiXKoncowa Step krokWyswietlania 'dodaje w pętli wszystkie równych sobie odstępujących pkt wykresu 
             If i <> 0 Then
                 Wykres2.Series(1).Points.AddXY(i, alfa0 * i ^ alfa1) 'w miejscu "i" o pole deltaOdleglosc dodaje dodatkowy przypisany obliczonym parametrom punkt
             End If
@@ -1042,15 +1042,15 @@ Public Class Form1
         Wykres2.Series(1).Name = "Regresja hiperboliczna" 'ustawiam nazwę z legendzie
         Wykres2.Series(1).BorderWidth = 1 'ustawiam szerokosc linii na 1
 
-        Dim pozycjaNaOsiYPoczatkowa As Double
-        Dim pozycjaNaOsiYKoncowa As Double
+        Dim pozycjaNaOsiXPoczatkowa As Double
+        Dim pozycjaNaOsiXKoncowa As Double
         Dim krokWyswietlania As Double
 
-        pozycjaNaOsiYPoczatkowa = Wykres2.ChartAreas(0).AxisX.Minimum ' poczatkowa pozycja na wykresie AxsiX
-        pozycjaNaOsiYKoncowa = Wykres2.ChartAreas(0).AxisX.Maximum 'koncowa pozycja na wykresie AxsiX
+        pozycjaNaOsiXPoczatkowa = Wykres2.ChartAreas(0).AxisX.Minimum ' poczatkowa pozycja na wykresie AxsiX
+        pozycjaNaOsiXKoncowa = Wykres2.ChartAreas(0).AxisX.Maximum 'koncowa pozycja na wykresie AxsiX
         krokWyswietlania = (Wykres2.ChartAreas(0).AxisX.Maximum - Wykres2.ChartAreas(0).AxisX.Minimum) * 0.01 'Odstęp miedzy punktami (liczony jako procent z przedziału wykresu osi X)
 
-        For i = pozycjaNaOsiYPoczatkowa To pozycjaNaOsiYKoncowa Step krokWyswietlania 'dodaje w pętli wszystkie równych sobie odstępujących pkt wykresu 
+        For i = pozycjaNaOsiXPoczatkowa To pozycjaNaOsiXKoncowa Step krokWyswietlania 'dodaje w pętli wszystkie równych sobie odstępujących pkt wykresu 
             If i <> 0 Then
                 Wykres2.Series(1).Points.AddXY(i, alfa0 + alfa1 * (1 / i)) 'w miejscu "i" o pole deltaOdleglosc dodaje dodatkowy przypisany obliczonym parametrom punkt
             End If
@@ -1199,15 +1199,15 @@ Public Class Form1
         Wykres2.Series(1).Name = "Regresja potęgowa"
         Wykres2.Series(1).BorderWidth = 1
 
-        Dim pozycjaNaOsiYPoczatkowa As Double
-        Dim pozycjaNaOsiYKoncowa As Double
+        Dim pozycjaNaOsiXPoczatkowa As Double
+        Dim pozycjaNaOsiXKoncowa As Double
         Dim krokWyswietlania As Double
 
-        pozycjaNaOsiYPoczatkowa = Wykres2.ChartAreas(0).AxisX.Minimum
-        pozycjaNaOsiYKoncowa = Wykres2.ChartAreas(0).AxisX.Maximum
+        pozycjaNaOsiXPoczatkowa = Wykres2.ChartAreas(0).AxisX.Minimum
+        pozycjaNaOsiXKoncowa = Wykres2.ChartAreas(0).AxisX.Maximum
         krokWyswietlania = (Wykres2.ChartAreas(0).AxisX.Maximum - Wykres2.ChartAreas(0).AxisX.Minimum) * 0.01
 
-        For i = pozycjaNaOsiYPoczatkowa To pozycjaNaOsiYKoncowa Step krokWyswietlania
+        For i = pozycjaNaOsiXPoczatkowa To pozycjaNaOsiXKoncowa Step krokWyswietlania
         Next
     End Sub
 
