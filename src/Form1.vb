@@ -543,7 +543,6 @@ Public Class Form1
     ''' </summary>
     Private Sub menuChoice(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim menuSelection As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
-        Dim menuIndex As Integer = CType(menuSelection.Tag, Integer)
         Select Case menuSelection.Tag
             Case 1
                 regresjaLiniowa()
@@ -1403,7 +1402,6 @@ Public Class Form1
     ''' never see it.
     ''' </summary>
     Private Sub DataGridView1_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles DataGridView1.DragEnter
-        Dim arr() As String = e.Data.GetFormats
         If e.Data.GetDataPresent("Text") Then
             'Display the drop effect
             e.Effect = DragDropEffects.Copy
@@ -1491,7 +1489,6 @@ Public Class Form1
     End Sub
 
     Private Sub DataGridView2_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles DataGridView2.DragEnter
-        Dim arr() As String = e.Data.GetFormats
         If e.Data.GetDataPresent("Text") Then
             'Display the drop effect
             e.Effect = DragDropEffects.Copy
@@ -1532,7 +1529,6 @@ Public Class Form1
     ''' </summary>
     Private Sub menuChoice2(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim menuSelection As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
-        Dim menuIndex As Integer = CType(menuSelection.Tag, Integer)
         Select Case menuSelection.Tag
             Case 1
 
@@ -1595,7 +1591,6 @@ Public Class Form1
     ''' </summary>
     Private Sub menuChoice3(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim menuSelection As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
-        Dim menuIndex As Integer = CType(menuSelection.Tag, Integer)
         Select Case menuSelection.Tag
             Case 1
 
