@@ -1323,19 +1323,17 @@ Public Class Form1
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             PoziomZroznicowania1 = 0
             Button6.Text = "Różnicuj (" + PoziomZroznicowania1.ToString() + ")"
-            Dim contents_of_file As String
             Dim strdane As String
             Dim separator As String
             Dim linie As String()
             ' Only the first file is read when several are dropped.
             Dim Files() As String = e.Data.GetData(DataFormats.FileDrop)
             Try
-                contents_of_file = My.Computer.FileSystem.ReadAllText(Files(0))
+                strdane = My.Computer.FileSystem.ReadAllText(Files(0))
             Catch ex As Exception
                 MsgBox("Nie można odczytać wybranego pliku.")
                 Exit Sub
             End Try
-            strdane = contents_of_file
 
             separator = InputBox("Wprowadź znak separatora. (pozostawienie pustego pola oznacza użycie tabulatora)")
 
@@ -1419,18 +1417,16 @@ Public Class Form1
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             PoziomZroznicowania2 = 0
             Button7.Text = "Różnicuj (" + PoziomZroznicowania2.ToString() + ")"
-            Dim contents_of_file As String
             Dim strdane As String
             Dim separator As String
             Dim linie As String()
             Dim Files() As String = e.Data.GetData(DataFormats.FileDrop)
             Try
-                contents_of_file = My.Computer.FileSystem.ReadAllText(Files(0))
+                strdane = My.Computer.FileSystem.ReadAllText(Files(0))
             Catch ex As Exception
                 MsgBox("Nie można odczytać wybranego pliku.")
                 Exit Sub
             End Try
-            strdane = contents_of_file
 
             separator = InputBox("Wprowadź znak separatora. (pozostawienie pustego pola oznacza użycie tabulatora)")
 
