@@ -368,11 +368,11 @@ Public Class Form1
         ' one from -15 to -5. A value of 0 is widened by 1.
         If (dane2.Count = 1) Then
             Dim polowa As Double = If(dane2.Min() = 0, 1, 0.5 * Math.Abs(dane2.Min()))
-            Wykres2.ChartAreas(0).AxisY.Minimum = Val(dane2.Min() - polowa)
-            Wykres2.ChartAreas(0).AxisY.Maximum = Val(dane2.Max() + polowa)
+            Wykres2.ChartAreas(0).AxisY.Minimum = dane2.Min() - polowa
+            Wykres2.ChartAreas(0).AxisY.Maximum = dane2.Max() + polowa
         Else
-            Wykres2.ChartAreas(0).AxisY.Minimum = Val(dane2.Min())
-            Wykres2.ChartAreas(0).AxisY.Maximum = Val(dane2.Max())
+            Wykres2.ChartAreas(0).AxisY.Minimum = dane2.Min()
+            Wykres2.ChartAreas(0).AxisY.Maximum = dane2.Max()
         End If
         Wykres2.ChartAreas(0).AxisY.LabelStyle.Format = "N3"
         Wykres2.ChartAreas(0).AxisX.LabelStyle.Format = "N3"
