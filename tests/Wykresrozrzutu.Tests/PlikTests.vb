@@ -1,6 +1,11 @@
 Imports System.IO
 
 Public Class PlikTests
+    Sub New()
+        ' Mono's open dialog refuses a typed file name while it remembers a desktop folder that is missing
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
+    End Sub
+
     <Fact>
     Sub WczytajDaneWypelniaObieTabele()
         Dim plik = Path.GetTempFileName()
